@@ -26,10 +26,10 @@ Public Class Form1
     ''' One more than the number of history rows kept.
     ''' </summary>
     Dim maxRow As Integer = 51
-    Dim historyFile As String = "ini\hisFile.txt"
+    Dim historyFile As String = "ini/hisFile.txt"
     Dim fileNameExte As String = ".txt"
     Dim fileFolder As String = "file"
-    Dim iniFile As String = "ini\clibo.cfg"
+    Dim iniFile As String = "ini/clibo.cfg"
 
     Dim hyoujiLeft As Integer  'X座標
     Dim hyoujiTop As Integer   '左上座標表示

@@ -9,7 +9,7 @@ Public Class Form2
     ''' Relative path, so it resolves against the current working directory. The file holds eight
     ''' lines in a fixed order that Load and OK must both follow.
     ''' </summary>
-    Dim iniFile As String = "ini\clibo.cfg"
+    Dim iniFile As String = "ini/clibo.cfg"
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
