@@ -23,7 +23,7 @@ Public Class ClipboardEventArgs
 End Class
 
 ''' <summary>
-''' Watches the clipboard while the form is open and raises ClipboardHandler once for each new text.
+''' Watches the clipboard while the form has a window and raises ClipboardHandler once for each new text.
 ''' </summary>
 Public Class MyClipboardViewer
     Private WithEvents timer As New Timer With {.Interval = 500}
@@ -32,8 +32,8 @@ Public Class MyClipboardViewer
     Public Event ClipboardHandler As cbEventHandler
 
     Public Sub New(ByVal form As Form)
-        AddHandler form.Load, Sub() timer.Start()
-        AddHandler form.FormClosed, Sub() timer.Stop()
+        AddHandler form.HandleCreated, Sub() timer.Start()
+        AddHandler form.HandleDestroyed, Sub() timer.Stop()
     End Sub
 
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
