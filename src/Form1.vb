@@ -176,6 +176,12 @@ Public Class Form1
 
             Me.Location = New Point(hyoujiLeft, hyoujiTop)
 
+            ' taskbarIn 5 hides the form from the taskbar; other values leave it shown. This comes
+            ' before minimizing: under Mono, hiding a minimized form from the taskbar hangs.
+            If taskbarIn = 5 Then
+                Me.ShowInTaskbar = False
+            End If
+
             If hyoujimini = "1" Then
                 Me.WindowState = FormWindowState.Minimized
             End If
@@ -232,11 +238,6 @@ Public Class Form1
         '0番目を読み込み
         fName = fileFolder & "\" & ComboBox_file.SelectedItem & fileNameExte
         initProcess(fName)
-
-        ' taskbarIn 5 hides the form from the taskbar; other values leave it shown.
-        If taskbarIn = 5 Then
-            Me.ShowInTaskbar = False
-        End If
 
     End Sub
     'Form閉じる
