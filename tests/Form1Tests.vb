@@ -163,6 +163,31 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub J12_ShiftZHotkeyTogglesMinimizedAndNormal()
+        Dim form As Form1 = Start(cfg:="120 120 0 0 1 0 0 6")
+        Dim hotkey As Message = Message.Create(form.Handle, &H312, IntPtr.Zero, IntPtr.Zero)
+
+        form.WindowTarget.OnMessage(hotkey)
+        Pump(100)
+        Assert.Equal(FormWindowState.Minimized, form.WindowState)
+        form.WindowTarget.OnMessage(hotkey)
+        Pump(100)
+        Assert.Equal(FormWindowState.Normal, form.WindowState)
+
+        form.Close()
+        Assert.True(form.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub J13_OpenFolderRunsExplorerAndCloses()
+        Dim form As Form1 = Start()
+
+        form.フォルダを開くToolStripMenuItem.PerformClick()
+
+        Assert.True(form.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub J14_ExitClosesAndWritesTheHistory()
         Dim form As Form1 = Start()
 
