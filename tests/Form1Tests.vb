@@ -30,7 +30,7 @@ Public Class Form1Tests
             {"6", Text.Encoding.ASCII.GetBytes("plain" & vbCrLf & "ascii")}}
         Dim form As Form1 = Start(files:=files)
 
-        For i As Integer = 1 To 4
+        For i As Integer = 0 To 4
             form.ComboBox_file.SelectedIndex = i
             Assert.Equal({"日本語のテキスト", "かな ABC"}, form.ListBox1.Items.Cast(Of String))
         Next
