@@ -341,6 +341,10 @@ Public Class Form1
         '3-2.
         Dim enc As System.Text.Encoding = GetCode(tb)
 
+        ' Binary-looking bytes or a tie: read in the system's default encoding.
+        If enc Is Nothing Then
+            enc = System.Text.Encoding.Default
+        End If
 
         '3-3.
         RichTextBox1.Text = enc.GetString(tb)

@@ -27,7 +27,8 @@ Public Class Form1Tests
             {"3", Text.Encoding.GetEncoding(51932).GetBytes(phrase)},
             {"4", Text.Encoding.GetEncoding(50220).GetBytes(phrase)},
             {"5", Text.Encoding.Unicode.GetBytes(phrase)},
-            {"6", Text.Encoding.ASCII.GetBytes("plain" & vbCrLf & "ascii")}}
+            {"6", Text.Encoding.ASCII.GetBytes("plain" & vbCrLf & "ascii")},
+            {"7", {&H41, &H7F, &HD, &HA, &H42}}}
         Dim form As Form1 = Start(files:=files)
 
         For i As Integer = 0 To 4
@@ -36,6 +37,9 @@ Public Class Form1Tests
         Next
         form.ComboBox_file.SelectedIndex = 5
         Assert.Equal({"plain", "ascii"}, form.ListBox1.Items.Cast(Of String))
+        ' GetCode cannot tell this one; it is read in the system's default encoding.
+        form.ComboBox_file.SelectedIndex = 6
+        Assert.Equal({"A" & ChrW(&H7F), "B"}, form.ListBox1.Items.Cast(Of String))
     End Sub
 
     <Fact>
