@@ -628,9 +628,14 @@ Public Class Form1
             ' "a", CRLF, "b", CRLF.
             clipstr = clipstr + Environment.NewLine
         Next
-        Clipboard.SetText(clipstr)
-        SendKeys.Send("+{INSERT}")
-        System.Threading.Thread.Sleep(100)
+        ' An empty file leaves clipstr empty, which Clipboard.SetText rejects.
+        If clipstr = "" Then
+            MsgBox("ペーストするデータがありません。")
+        Else
+            Clipboard.SetText(clipstr)
+            SendKeys.Send("+{INSERT}")
+            System.Threading.Thread.Sleep(100)
+        End If
         clipstr = ""
 
         If Me.CheckBox_topmost.CheckState = CheckState.Unchecked Then
