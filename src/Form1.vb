@@ -255,9 +255,9 @@ Public Class Form1
                 Else
 
                     Dim strChshiki As String
-                    ' Line breaks become the literal text \r\n so each entry stays on one line;
-                    ' Form1_Load reverses this.
-                    strChshiki = DataGridView1(n, i).Value.ToString().Replace(Environment.NewLine, "\r\n")
+                    ' Line breaks, lone line feeds too, become the literal text \r\n so each entry
+                    ' stays on one line; Form1_Load reverses this.
+                    strChshiki = DataGridView1(n, i).Value.ToString().Replace(Environment.NewLine, "\r\n").Replace(vbLf, "\r\n")
                     itemsText.Add(strChshiki)
                 End If
 
