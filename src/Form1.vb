@@ -206,21 +206,21 @@ Public Class Form1
         '━━━━━━━━━━━━━━━━━━━━━━━━
         'フォルダの中のファイル取得
 
-        ' (2)コンボボックスのリストをクリア
+        'コンボボックスのリストをクリア
         ComboBox_file.Items.Clear()
 
 
-        ' (3)指定フォルダ内にある指定された拡張子のファイル名を取得
+        '指定フォルダ内にある指定された拡張子のファイル名を取得
         fileArray = IO.Directory.GetFiles(fileFolder, "*" & fileNameExte)
 
-        ' (3A)該当ファイルがなかった場合の処理
+        '該当ファイルがなかった場合の処理
         If fileArray.Length = 0 Then
             MsgBox("ファイルがありません。" & vbCrLf & "ファイルを用意してください。")
             Me.Close()
             Exit Sub
         End If
 
-        ' (4)コンボボックスにファイル名のみのリストを追加（拡張子を除く)
+        'コンボボックスにファイル名のみのリストを追加（拡張子を除く)
         For i As Integer = 0 To fileArray.Length - 1
 
             '拡張子を除くファイル名を取り出す。（これをコンボに入れないと補完できない。）
@@ -336,9 +336,7 @@ Public Class Form1
 
         Dim iret As Integer = 0
 
-        '3-1.
         Dim tb() As Byte = System.IO.File.ReadAllBytes(fName)
-        '3-2.
         Dim enc As System.Text.Encoding = GetCode(tb)
 
         ' Binary-looking bytes or a tie: read in the system's default encoding.
@@ -346,11 +344,9 @@ Public Class Form1
             enc = System.Text.Encoding.Default
         End If
 
-        '3-3.
         RichTextBox1.Text = enc.GetString(tb)
 
-        '①RichTextbox をセットする
-        '2-3-1
+        'RichTextbox をセットする
         '**********************************************
         Dim s As String = String.Empty
         Dim cnt As Integer = 0
@@ -359,17 +355,13 @@ Public Class Form1
 
         ' RichTextBox1 is hidden and serves only to split the decoded text into Lines.
         For cnt = 0 To RichTextBox1.Lines.Length - 1
-            '2-3-2
             s = RichTextBox1.Lines(cnt)
 
-            '2-3-3
             confInfo.Add(s)
             '**********************************************
         Next
 
-        '2-4
         ListBox1.Items.Clear()
-        '2-5
         For i As Integer = 0 To cnt - 1
             ListBox1.Items.Add(confInfo.Item(i))
         Next
