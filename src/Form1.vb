@@ -526,9 +526,9 @@ Public Class Form1
         Next i
 
 
-        Dim kanaBytes As Integer = 0
+        Dim utf8Bytes As Integer = 0
         Dim sjisBytes As Integer = 0
-        Dim multiBytes As Integer = 0
+        Dim eucBytes As Integer = 0
 
         ' Changing i inside the For loop skips the trail byte, so each Shift_JIS pair is counted
         ' once.
@@ -550,13 +550,13 @@ Public Class Form1
 
             If ((&HA1 <= c0 AndAlso c0 <= &HFE) AndAlso (&HA1 <= c1 AndAlso c1 <= &HFE)) OrElse _
                 (c0 = &H8E AndAlso (&HA1 <= c1 AndAlso c1 <= &HDF)) Then
-                multiBytes += 2
+                eucBytes += 2
                 i += 1
             ElseIf i < length - 2 Then
                 c2 = bytes(i + 2)
                 If c0 = &H8F AndAlso (&HA1 <= c1 AndAlso c1 <= &HFE) AndAlso _
                     (&HA1 <= c2 AndAlso c2 <= &HFE) Then
-                    multiBytes += 3
+                    eucBytes += 3
                     i += 2
                 End If
             End If
@@ -567,26 +567,26 @@ Public Class Form1
             c0 = bytes(i)
             c1 = bytes(i + 1)
             If ((&HC0 <= c0 AndAlso c0 <= &HDF) AndAlso (&H80 <= c1 AndAlso c1 <= &HBF)) Then
-                kanaBytes += 2
+                utf8Bytes += 2
                 i += 1
             ElseIf i < length - 2 Then
                 c2 = bytes(i + 2)
                 If ((&HE0 <= c0 AndAlso c0 <= &HEF) AndAlso _
                     (&H80 <= c1 AndAlso c1 <= &HBF) AndAlso _
                     (&H80 <= c2 AndAlso c2 <= &HBF)) Then
-                    kanaBytes += 3
+                    utf8Bytes += 3
                     i += 2
                 End If
             End If
         Next i
 
         ' The winning count must be strictly ahead of both others, so a tie returns Nothing.
-        ' Example: E3 81 82 gives kanaBytes 3, sjisBytes 2 and multiBytes 0, so UTF-8 is chosen.
-        If multiBytes > sjisBytes AndAlso multiBytes > kanaBytes Then
+        ' Example: E3 81 82 gives utf8Bytes 3, sjisBytes 2 and eucBytes 0, so UTF-8 is chosen.
+        If eucBytes > sjisBytes AndAlso eucBytes > utf8Bytes Then
             Return System.Text.Encoding.GetEncoding(51932)
-        ElseIf sjisBytes > multiBytes AndAlso sjisBytes > kanaBytes Then
+        ElseIf sjisBytes > eucBytes AndAlso sjisBytes > utf8Bytes Then
             Return System.Text.Encoding.GetEncoding(932)
-        ElseIf kanaBytes > multiBytes AndAlso kanaBytes > sjisBytes Then
+        ElseIf utf8Bytes > eucBytes AndAlso utf8Bytes > sjisBytes Then
             Return System.Text.Encoding.UTF8
         End If
         Return Nothing
