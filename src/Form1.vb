@@ -373,8 +373,8 @@ Public Class Form1
 
     'フォルダを開く
     Private Sub フォルダを開くToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles フォルダを開くToolStripMenuItem.Click
-        ' Opens the same relative "file" folder as fileFolder, then closes the form.
-        Process.Start("EXPLORER.EXE", "file")
+        ' Opens fileFolder, then closes the form.
+        Process.Start("EXPLORER.EXE", fileFolder)
         Me.Close()
     End Sub
     '終了
