@@ -108,7 +108,6 @@ Public Class Form1
             Dim rowNum As Integer = 0
 
             Dim str As String = ""
-            Dim str2 As String = ""
 
             DataGridView1.Rows.Clear() ' 行のクリア
             ' Each line below adds a row before filling the previous one, so one empty row always
@@ -123,9 +122,8 @@ Public Class Form1
 
                     ' Form1_Closing writes line breaks as the literal text \r\n so each entry fits
                     ' one line; this turns them back.
-                    str2 = str.Replace("\r\n", Environment.NewLine)
                     DataGridView1.Rows.Add()
-                    DataGridView1.Item(0, rowNum).Value = str2
+                    DataGridView1.Item(0, rowNum).Value = str.Replace("\r\n", Environment.NewLine)
 
 
                     rowNum = rowNum + 1
@@ -254,20 +252,15 @@ Public Class Form1
                 If DataGridView1(n, i).Value Is Nothing Then
                 Else
 
-                    Dim strChshiki As String
                     ' Line breaks, lone line feeds too, become the literal text \r\n so each entry
                     ' stays on one line; Form1_Load reverses this.
-                    strChshiki = DataGridView1(n, i).Value.ToString().Replace(Environment.NewLine, "\r\n").Replace(vbLf, "\r\n")
-                    itemsText.Add(strChshiki)
+                    itemsText.Add(DataGridView1(n, i).Value.ToString().Replace(Environment.NewLine, "\r\n").Replace(vbLf, "\r\n"))
                 End If
 
             Next
 
-            Dim strList As String() = itemsText.ToArray()
             ' The grid has one column, so each row writes a single value and no comma.
-            Dim joinStr As String = String.Join(",", strList)
-
-            sw.WriteLine(joinStr)
+            sw.WriteLine(String.Join(",", itemsText))
         Next
 
         sw.Close()
@@ -334,8 +327,6 @@ Public Class Form1
     'ファイル読込
     Public Function initProcess(ByVal fName As String) As Integer
 
-        Dim iret As Integer = 0
-
         Dim tb() As Byte = System.IO.File.ReadAllBytes(fName)
         Dim enc As System.Text.Encoding = GetCode(tb)
 
@@ -348,16 +339,13 @@ Public Class Form1
 
         'RichTextbox をセットする
         '**********************************************
-        Dim s As String = String.Empty
         Dim cnt As Integer = 0
         Dim confInfo As New ArrayList
 
 
         ' RichTextBox1 is hidden and serves only to split the decoded text into Lines.
         For cnt = 0 To RichTextBox1.Lines.Length - 1
-            s = RichTextBox1.Lines(cnt)
-
-            confInfo.Add(s)
+            confInfo.Add(RichTextBox1.Lines(cnt))
             '**********************************************
         Next
 
@@ -366,8 +354,7 @@ Public Class Form1
             ListBox1.Items.Add(confInfo.Item(i))
         Next
 
-        ' Always 0.
-        Return iret
+        Return 0
     End Function
 
 
