@@ -340,18 +340,18 @@ Public Class Form1
         'RichTextbox をセットする
         '**********************************************
         Dim cnt As Integer = 0
-        Dim confInfo As New ArrayList
+        Dim phraseLines As New ArrayList
 
 
         ' RichTextBox1 is hidden and serves only to split the decoded text into Lines.
         For cnt = 0 To RichTextBox1.Lines.Length - 1
-            confInfo.Add(RichTextBox1.Lines(cnt))
+            phraseLines.Add(RichTextBox1.Lines(cnt))
             '**********************************************
         Next
 
         ListBox1.Items.Clear()
         For i As Integer = 0 To cnt - 1
-            ListBox1.Items.Add(confInfo.Item(i))
+            ListBox1.Items.Add(phraseLines.Item(i))
         Next
 
         Return 0
